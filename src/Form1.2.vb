@@ -64,6 +64,7 @@ Partial Public Class Form1
     Dim TimeOutInCall As Integer = 6000
     Dim siteType(maxNumberSites) As String
     Dim siteActive(maxNumberSites) As Boolean
+    Dim siteBypass(maxNumberSites) As Boolean
     Dim sitePacketLoss(maxNumberSites, 5) As Integer
     Dim oldSitePacketLoss(maxNumberSites) As Integer
     Dim oldSitePacketLossVPL(maxNumberSites) As Integer
@@ -288,8 +289,8 @@ Partial Public Class Form1
         ' This lets the grid and status bar repaint before monitoring starts.
         My.Application.DoEvents()
         ' Under AutoStart, monitoring starts without the question that load_sites asks in manual
-        ' mode.
-        If My.Settings.AutoStartFlag Then StartMonitorToolStripMenuItem1.PerformClick()
+        ' mode. It starts once Form1_Load has returned, since Mono shows the window only then.
+        If My.Settings.AutoStartFlag Then BeginInvoke(New MethodInvoker(AddressOf StartMonitorToolStripMenuItem1.PerformClick))
     End Sub
 
     Private Sub load_sites()
@@ -342,10 +343,10 @@ Partial Public Class Form1
                     Else
                         mySites(sitecount, 1) = My.Settings.GlobalPort
                     End If
+                    sitecount += 1
                 Catch ex As FileIO.MalformedLineException
                     MsgBox("Line " & ex.Message & "Is Not valid And will be skipped.")
                 End Try
-                sitecount += 1
             End While
         End Using
 

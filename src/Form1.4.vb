@@ -86,7 +86,7 @@ Partial Public Class Form1
 
                             StartTimes(Which) = Now()
 
-                        Case line.Contains("system Is Not in a call")
+                        Case line.Contains("system is not in a call")
                             ATLB2(Which, "|" & Which.ToString & "|0|KA:Rx|" & mySites(Which, 0))
 
                         Case line.Contains("callinfo:")
@@ -246,7 +246,6 @@ Partial Public Class Form1
                         End If
                     End If
                 End Try
-                My.Application.DoEvents()
             End While
         Catch ex As Exception
 
@@ -284,7 +283,6 @@ Partial Public Class Form1
         SyncLock Form1.queueData.SyncRoot
             Form1.queueData.Enqueue(dt + " " + msg)
         End SyncLock
-        My.Application.DoEvents()
     End Sub
 
     Private Sub gmlogx(msg As Object)
@@ -472,7 +470,7 @@ Partial Public Class Form1
 
     Private Sub TouchifAvailableToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TouchifAvailableToolStripMenuItem.Click
         If siteModel(currentRow).Contains("Group") Or siteModel(currentRow).Contains("Centro") Then
-            Process.Start("http://" & mySites(currentRow, 0) & "/touch/index.html")
+            Process.Start("http://" & mySites(currentRow, 11) & "/touch/index.html")
             Exit Sub
         End If
         MsgBox("Sorry, that system does not support touch.")
@@ -480,7 +478,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub BrowserOnlyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BrowserOnlyToolStripMenuItem.Click
-        Process.Start("http://" & mySites(currentRow, 0))
+        Process.Start("http://" & mySites(currentRow, 11))
         DGV.ClearSelection()
 
     End Sub

@@ -11,7 +11,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub FadeMe(ByVal o As Double)
-
+        If My.Settings.AutoFade Then Me.Opacity = o
     End Sub
 
     Private Sub askForEmail()
@@ -23,11 +23,18 @@ Partial Public Class Form1
     End Sub
 
     Private Sub SaveProfileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveProfileToolStripMenuItem.Click
-
+        SaveToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub BypassSiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BypassSiteToolStripMenuItem.Click
-
+        ' The row stays visible and in Save Sites; StartProcess restarts the worker only once the
+        ' site is no longer bypassed.
+        Try
+            siteBypass(currentRow) = Not siteBypass(currentRow)
+            If siteBypass(currentRow) Then myThread(currentRow).Abort()
+        Catch ex As Exception
+            MsgBox("No row selected.")
+        End Try
     End Sub
 
     ''' <summary>
@@ -351,7 +358,7 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' The insert gives no column list, so values map to these 64 columns by position. Their order
+    ''' The insert gives no column list, so values map to these 80 columns by position. Their order
     ''' must match the expanded grid header order.
     ''' </summary>
     Private Sub BuildSQLTable()
@@ -359,6 +366,7 @@ Partial Public Class Form1
 "`Count`," +
 "`Time_Stamp`," +
 "`IP_Address`," +
+"`Site_Port`," +
 "`Control_Status`," +
 "`System_Name`," +
 "`Near_Mute_Status`," +
@@ -384,6 +392,9 @@ Partial Public Class Form1
 "`Speed`," +
 "`Q_931`," +
 "`Num_Calls`," +
+"`Time_in_Last_Call`," +
+"`Total_Time_in_Calls`," +
+"`Codec_Up_Time`," +
 "`Call_ID`," +
 "`Call_Rate_Tx`," +
 "`Call_Rate_Rx`," +
@@ -391,29 +402,41 @@ Partial Public Class Form1
 "`Percent_Packet_Loss`," +
 "`Video_Protocol_Tx`," +
 "`Video_Protocol_Rx`," +
-"`Video_Format_Tx`," +
-"`Video_Format_Rx`," +
-"`Audio_Protocol_Tx`," +
-"`Audio_Protocol_Rx`," +
 "`Comm_Protocol_Tx`," +
 "`Comm_Protocol_Rx`," +
+"`Audio_Protocol_Tx`," +
+"`Audio_Protocol_Rx`," +
+"`Video_Format_Tx`," +
+"`Video_Format_Rx`," +
 "`Audio_Rate_Tx`," +
 "`Audio_Rate_Rx`," +
+"`Audio_Packet_Loss_Tx`," +
+"`Audio_Packet_Loss_Rx`," +
+"`Audio_Jitter_Tx`," +
+"`Audio_Jitter_Rx`," +
 "`Video_Rate_Tx`," +
 "`Video_Rate_Rx`," +
 "`Video_Rate_Used_Tx`," +
 "`Video_Rate_Used_Rx`," +
 "`Video_Frame_Rate_Tx`," +
 "`Video_Frame_Rate_Rx`," +
-"`Video_FEC_Errors`," +
-"`Audio_Packet_Loss_Tx`," +
-"`Audio_Packet_Loss_Rx`," +
-"`Audio_Jitter_Tx`," +
-"`Audio_Jitter_Rx`," +
 "`Video_Packet_Loss_Tx`," +
 "`Video_Packet_Loss_Rx`," +
 "`Video_Jitter_Tx`," +
 "`Video_Jitter_Rx`," +
+"`Video_FEC_Errors`," +
+"`Content_Rate_Tx`," +
+"`Content_Rate_Rx`," +
+"`Content_Rate_Used_Tx`," +
+"`Content_Rate_Used_Rx`," +
+"`Content_Frame_Rate_Tx`," +
+"`Content_Frame_Rate_Rx`," +
+"`Content_Packet_Loss_Tx`," +
+"`Content_Packet_Loss_Rx`," +
+"`Content_Format_Tx`," +
+"`Content_Format_Rx`," +
+"`Content_Protocol_Tx`," +
+"`Content_Protocol_Rx`," +
 "`Encryption`," +
 "`Remote_System_ID`," +
 "`Caps`," +
@@ -422,11 +445,21 @@ Partial Public Class Form1
 "`Call`" & vbTab &
 ")"
 
-
+        ' On later starts the table exists already, and that failure is only logged.
+        SQL_Execute(sql_String)
     End Sub
 
     Private Sub SQL_Execute(SQL_cmd As String)
-
+        Try
+            Using conn As New SqliteConnection(VTC_M2_DB)
+                conn.Open()
+                Using cmd As New SqliteCommand(SQL_cmd, conn)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
+        Catch ex As Exception
+            gmlogx("SQL_Execute failure: " & ex.Message)
+        End Try
     End Sub
 
     ''' <summary>
