@@ -1,0 +1,70 @@
+Imports System.Drawing
+Imports VTCM2
+
+''' <summary>Jobs 3 to 6, 15 and 22: the monitor against the codec stand-in.</summary>
+Public Class MonitorTests
+
+    <Fact>
+    Public Sub MonitorFollowsLoginCallStatisticsAndHangup()
+        Using codec As New StandIn("secret", "BoardRoom-East")
+            Dim f = NewForm()
+            SetF(f, "TimeOutInCall", 1000)
+            AddSite("127.0.0.1", codec.Port, "secret")
+            StartMonitor(f)
+            Try
+                ' Login: Password Sent, Paired, then the keep-alive answer; identity cells filled.
+                WaitFor("keep-alive", Function() Cell(f, 0, "dgvCS") = "KA:Rx")
+                Assert.Equal("BoardRoom-East", Cell(f, 0, "dgv_systemName"))
+                WaitFor("identity", Function() Cell(f, 0, "dgv_Model") = "Group BoardRoom-East")
+                Assert.Equal("SN" & codec.Port & "BoardRoom-East", Cell(f, 0, "dgv_SerialNumber"))
+                Dim queue = OnUi(Function() DebugWindow().lb_queue.Items.Cast(Of String)().ToList())
+                Assert.Contains(queue, Function(l) l.StartsWith("FQ: ") AndAlso l.EndsWith("|0|Paired|127.0.0.1:" & codec.Port & ": Paired"))
+                Assert.Equal(OnUi(Function() DebugWindow().lb_queue.Items.Count - 1), OnUi(Function() DebugWindow().lb_queue.SelectedIndex))
+                Assert.Equal("1 Sites", OnUi(Function() f.TSS_Site.Text))
+
+                ' An outgoing call: green row, far end, speed, then statistics.
+                codec.Send("dial Far1 5551 384")
+                WaitFor("connected", Function() f.DGV.Rows(0).DefaultCellStyle.BackColor = Color.LimeGreen)
+                Assert.Equal("Far1 \ 5551", Cell(f, 0, "dgvFE"))
+                Assert.Equal("384", Cell(f, 0, "dgvSpeed"))
+                Assert.Equal("outgoing", Cell(f, 0, "dgvIO"))
+                WaitFor("statistics", Function() Cell(f, 0, "dgv_xrate") = "384K/384K" AndAlso Cell(f, 0, "dgv_ctp") = "H.239/H.239")
+                Assert.Equal("AES-BoardRoom-East", Cell(f, 0, "dgv_dc"))
+                Assert.Equal("320K/320K", Cell(f, 0, "dgv_vru"))
+                WaitFor("duration", Function() Cell(f, 0, "dgvDuration") Like "00:00:0#")
+                Assert.Equal("1 Active Calls", OnUi(Function() f.TSS_ActiveCalls.Text))
+
+                ' New packet loss turns the loss cells pink.
+                codec.Send("loss 40")
+                WaitFor("loss", Function() Cell(f, 0, "dgv_pktloss") = "40")
+                WaitFor("pink", Function() f.DGV.Rows(0).Cells("dgv_pktloss").Style.BackColor = Color.LightPink AndAlso
+                                    f.DGV.Rows(0).Cells("dgv_ppktloss").Style.BackColor = Color.Pink)
+
+                ' Session logging: each tick logs the site in a call to the .xml, .csv and vtc_m2.
+                Dim before = Rows("select * from vtc_m2").Count
+                OnUi(Sub() f.Timer_XML.Enabled = False)
+                CallOn(f, "Timer_XML_Tick", Nothing, EventArgs.Empty)
+                Dim stored = Rows("select * from vtc_m2")
+                Assert.Equal(before + 1, stored.Count)
+                Assert.Equal("127.0.0.1:" & codec.Port, stored.Last()("IP_Address"))
+                Assert.Equal("384", stored.Last()("Call_Rate_Tx"))
+                Assert.Equal("384", stored.Last()("Call_Rate_Rx"))
+                Assert.Contains("<Call_Rate_Tx>384</Call_Rate_Tx><Call_Rate_Rx>384</Call_Rate_Rx>", File.ReadAllText(Dir & "/stamp.xml"))
+                Dim csv = File.ReadAllLines(Dir & "/stamp.csv").Last()
+                Assert.Contains(",127.0.0.1:" & codec.Port & "," & codec.Port & ",", csv)
+                Assert.Contains(",outgoing,", csv)
+                Assert.Contains(",384,384,40,", csv)
+
+                ' Hangup: white row, and the .cdr holds a record for each call state.
+                codec.Send("hangup")
+                WaitFor("ended", Function() Cell(f, 0, "dgvStatus") = "disconnected" AndAlso f.DGV.Rows(0).DefaultCellStyle.BackColor = Color.White)
+                Dim cdr = File.ReadAllLines(Dir & "/stamp.cdr")
+                Assert.Equal(5, cdr.Length)
+                Assert.Contains("connecting,=""384""", cdr(1))
+                Assert.Contains(",disconnected,", cdr(4))
+            Finally
+                StopMonitor(f)
+            End Try
+        End Using
+    End Sub
+End Class
