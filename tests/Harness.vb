@@ -156,27 +156,51 @@ Friend Module Harness
     End Sub
 
     ''' <summary>
-    ''' Answers the next dialog that opens (a message box or input box) from another thread:
-    ''' types the text, if given, into its text box and presses the button.
+    ''' Runs a handler on the UI thread and answers, from another thread, the dialogs it opens (a
+    ''' message box, input box or file dialog), one answer each in order: "Yes", "OK", or
+    ''' "OK:text" to type the text first. Returns the captions of the dialogs answered.
     ''' </summary>
-    Public Function Answer(button As String, Optional text As String = Nothing) As Tasks.Task
-        Return Tasks.Task.Run(Sub()
-                                  Dim deadline = DateTime.Now.AddSeconds(20)
-                                  Do Until DateTime.Now > deadline OrElse OnUi(Function() Press(button, text))
-                                      Thread.Sleep(100)
-                                  Loop
-                              End Sub)
+    Public Function Answering(handler As Action, ParamArray answers() As String) As List(Of String)
+        Dim captions As New List(Of String)
+        Dim done As Boolean
+        Dim answerer = Tasks.Task.Run(Sub()
+                                          For Each answer In answers
+                                              Dim deadline = DateTime.Now.AddSeconds(15)
+                                              Do Until OnUi(Function() Press(answer, captions))
+                                                  If DateTime.Now > deadline Then Exit For
+                                                  Thread.Sleep(100)
+                                              Loop
+                                          Next
+                                          ' A dialog no answer was given for is closed, and counted.
+                                          Do Until done
+                                              OnUi(Function() Press("OK", captions) OrElse Press("No", captions) OrElse Press("Cancel", captions))
+                                              Thread.Sleep(100)
+                                          Loop
+                                      End Sub)
+        OnUi(handler)
+        done = True
+        answerer.Wait(20000)
+        Return captions
     End Function
 
-    Private Function Press(button As String, text As String) As Boolean
-        For Each form As Form In Application.OpenForms
-            If form.Modal Then
-                Dim b = Controls(form).OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = button)
-                If b Is Nothing Then Continue For
-                If text IsNot Nothing Then Controls(form).OfType(Of TextBox)().First().Text = text
-                b.PerformClick()
-                Return True
+    Private ReadOnly answered As New List(Of Form)
+
+    Private Function Press(answer As String, captions As List(Of String)) As Boolean
+        Dim parts = answer.Split(New Char() {":"c}, 2)
+        For Each form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not form.Modal OrElse Not form.Visible OrElse answered.Contains(form) Then Continue For
+            Dim all = Controls(form).ToList()
+            Dim button = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = parts(0))
+            If button Is Nothing Then Continue For
+            If parts.Length > 1 Then
+                Dim box As Control = all.OfType(Of TextBox)().FirstOrDefault()
+                If box Is Nothing Then box = all.OfType(Of ComboBox)().First()
+                box.Text = parts(1)
             End If
+            answered.Add(form)
+            captions.Add(form.Text)
+            button.PerformClick()
+            Return True
         Next
         Return False
     End Function
@@ -189,13 +213,6 @@ Friend Module Harness
             Next
         Next
     End Function
-
-    ''' <summary>Runs a handler that opens a dialog, and answers the dialog.</summary>
-    Public Sub Answering(button As String, handler As Action, Optional text As String = Nothing)
-        Dim answerer = Answer(button, text)
-        OnUi(handler)
-        Assert.True(answerer.Wait(25000))
-    End Sub
 
     ''' <summary>Rows of vtc_m2 in the working folder's database.</summary>
     Public Function Rows(sql As String) As List(Of Dictionary(Of String, String))
