@@ -15,8 +15,9 @@ Imports VTCM2
 Friend Module Harness
     Public ReadOnly Property Settings As VTCM2.My.MySettings = VTCM2.My.MySettings.Default
 
-    Public Function DebugWindow() As debug_output
-        Return VTCM2.My.MyProject.Forms.debug_output
+    ''' <summary>The UI thread's default instance of a form (My.Forms keeps one per thread).</summary>
+    Public Function Forms() As VTCM2.My.MyProject.MyForms
+        Return OnUi(Function() VTCM2.My.MyProject.Forms)
     End Function
     Public Dir As String
 
@@ -78,7 +79,13 @@ Friend Module Harness
     ''' <summary>Waits up to the given seconds for a condition checked on the UI thread.</summary>
     Public Sub WaitFor(what As String, condition As Func(Of Boolean), Optional seconds As Integer = 20)
         Dim deadline = DateTime.Now.AddSeconds(seconds)
-        Do Until OnUi(condition)
+        Do Until OnUi(Function()
+                          Try
+                              Return condition()
+                          Catch ex As Exception
+                              Return False
+                          End Try
+                      End Function)
             If DateTime.Now > deadline Then Throw New TimeoutException(what)
             Thread.Sleep(100)
         Loop
@@ -166,10 +173,11 @@ Friend Module Harness
         Dim answerer = Tasks.Task.Run(Sub()
                                           For Each answer In answers
                                               Dim deadline = DateTime.Now.AddSeconds(15)
-                                              Do Until OnUi(Function() Press(answer, captions))
+                                              ' A dialog is answered once it has had time to fill itself in.
+                                              Do
+                                                  Thread.Sleep(400)
                                                   If DateTime.Now > deadline Then Exit For
-                                                  Thread.Sleep(100)
-                                              Loop
+                                              Loop Until OnUi(Function() Press(answer, captions))
                                           Next
                                           ' A dialog no answer was given for is closed, and counted.
                                           Do Until done
@@ -194,7 +202,7 @@ Friend Module Harness
             If button Is Nothing Then Continue For
             If parts.Length > 1 Then
                 Dim box As Control = all.OfType(Of TextBox)().FirstOrDefault()
-                If box Is Nothing Then box = all.OfType(Of ComboBox)().First()
+                If box Is Nothing Then box = all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
                 box.Text = parts(1)
             End If
             answered.Add(form)

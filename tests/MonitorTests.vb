@@ -17,9 +17,9 @@ Public Class MonitorTests
                 Assert.Equal("BoardRoom-East", Cell(f, 0, "dgv_systemName"))
                 WaitFor("identity", Function() Cell(f, 0, "dgv_Model") = "Group BoardRoom-East")
                 Assert.Equal("SN" & codec.Port & "BoardRoom-East", Cell(f, 0, "dgv_SerialNumber"))
-                Dim queue = OnUi(Function() DebugWindow().lb_queue.Items.Cast(Of String)().ToList())
+                Dim queue = OnUi(Function() Forms().debug_output.lb_queue.Items.Cast(Of String)().ToList())
                 Assert.Contains(queue, Function(l) l.StartsWith("FQ: ") AndAlso l.EndsWith("|0|Paired|127.0.0.1:" & codec.Port & ": Paired"))
-                Assert.Equal(OnUi(Function() DebugWindow().lb_queue.Items.Count - 1), OnUi(Function() DebugWindow().lb_queue.SelectedIndex))
+                Assert.Equal(OnUi(Function() Forms().debug_output.lb_queue.Items.Count - 1), OnUi(Function() Forms().debug_output.lb_queue.SelectedIndex))
                 Assert.Equal("1 Sites", OnUi(Function() f.TSS_Site.Text))
 
                 ' An outgoing call: green row, far end, speed, then statistics.
