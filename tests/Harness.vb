@@ -109,6 +109,7 @@ Friend Module Harness
         Form1.queueData.Clear()
         Array.Clear(Form1.mySites, 0, Form1.mySites.Length)
         Array.Clear(Form1.siteModel, 0, Form1.siteModel.Length)
+        OnUi(Sub() Forms().debug_output.lb_queue.Items.Clear())
         Return OnUi(Function()
                         Dim f As New Form1()
                         Dim handle = f.Handle
@@ -239,6 +240,18 @@ Friend Module Harness
         End Using
         Return result
     End Function
+
+    ''' <summary>
+    ''' Mono starts what the program hands to the shell (a web address, a mailto address) as a
+    ''' program in the working folder when one is there: this puts a stand-in opener there under
+    ''' that name, which writes the address it was started as to opened.txt.
+    ''' </summary>
+    Public Sub Opener(address As String)
+        Dim file = Path.Combine(Dir, address)
+        IO.Directory.CreateDirectory(Path.GetDirectoryName(file))
+        IO.File.WriteAllText(file, "#!/bin/sh" & vbLf & "echo ""$0"" | sed 's|^" & Dir & "/||' >> '" & Dir & "/opened.txt'" & vbLf)
+        Process.Start(New ProcessStartInfo("chmod", "+x """ & file & """") With {.UseShellExecute = False}).WaitForExit()
+    End Sub
 
     Public Function FreePort() As Integer
         Dim l As New TcpListener(IPAddress.Loopback, 0)

@@ -11,6 +11,7 @@ Public Class MonitorTests
             SetF(f, "TimeOutInCall", 1000)
             AddSite("127.0.0.1", codec.Port, "secret")
             StartMonitor(f)
+            OnUi(Sub() f.Timer_XML.Enabled = False)
             Try
                 ' Login: Password Sent, Paired, then the keep-alive answer; identity cells filled.
                 WaitFor("keep-alive", Function() Cell(f, 0, "dgvCS") = "KA:Rx")
@@ -28,6 +29,9 @@ Public Class MonitorTests
                 Assert.Equal("Far1 \ 5551", Cell(f, 0, "dgvFE"))
                 Assert.Equal("384", Cell(f, 0, "dgvSpeed"))
                 Assert.Equal("outgoing", Cell(f, 0, "dgvIO"))
+                ' The outgoing connecting state wrote one record at once.
+                Assert.Single(Rows("select * from vtc_m2"))
+                Assert.Single(File.ReadAllLines(Dir & "/stamp.csv").Skip(1))
                 WaitFor("statistics", Function() Cell(f, 0, "dgv_xrate") = "384K/384K" AndAlso Cell(f, 0, "dgv_ctp") = "H.239/H.239")
                 Assert.Equal("AES-BoardRoom-East", Cell(f, 0, "dgv_dc"))
                 Assert.Equal("320K/320K", Cell(f, 0, "dgv_vru"))
@@ -42,7 +46,6 @@ Public Class MonitorTests
 
                 ' Session logging: each tick logs the site in a call to the .xml, .csv and vtc_m2.
                 Dim before = Rows("select * from vtc_m2").Count
-                OnUi(Sub() f.Timer_XML.Enabled = False)
                 CallOn(f, "Timer_XML_Tick", Nothing, EventArgs.Empty)
                 Dim stored = Rows("select * from vtc_m2")
                 Assert.Equal(before + 1, stored.Count)
@@ -66,5 +69,76 @@ Public Class MonitorTests
                 StopMonitor(f)
             End Try
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub MonitorKeepsTakingQueueLinesWhileASiteFailsItsPassword()
+        Using codec As New StandIn("right", "Secure-Room-West")
+            Dim f = NewForm()
+            AddSite("127.0.0.1", codec.Port, "wrong")
+            StartMonitor(f)
+            Try
+                ' Each failed session ends its worker, and the monitor restarts it.
+                Dim lines = Function() Forms().debug_output.lb_queue.Items.Cast(Of String)()
+                WaitFor("many lines", Function() lines().Count(Function(l) l.EndsWith("|0|Password failed")) >= 6, 40)
+                Assert.Contains(lines(), Function(l) l.EndsWith("|0|Unable to connect! Re-try."))
+            Finally
+                StopMonitor(f)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BypassedSiteIsNotRestartedUntilBypassedAgain()
+        Using codec As New StandIn("", "Lobby-Display-Codec")
+            Dim f = NewForm()
+            AddSite("127.0.0.1", codec.Port)
+            StartMonitor(f)
+            Try
+                WaitFor("paired", Function() Cell(f, 0, "dgvCS") = "KA:Rx")
+                Dim worker = Function() CType(GetF(f, "myThread"), Thread())(0)
+                Dim first = worker()
+                Form1.currentRow = 0
+                OnUi(Sub() f.BypassSiteToolStripMenuItem.PerformClick())
+                Assert.True(first.Join(10000))
+                Thread.Sleep(1500)
+                Assert.Same(first, worker())
+                Assert.True(OnUi(Function() f.DGV.Rows(0).Visible))
+                OnUi(Sub() f.BypassSiteToolStripMenuItem.PerformClick())
+                WaitFor("restarted", Function() worker() IsNot first AndAlso worker().IsAlive)
+            Finally
+                StopMonitor(f)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SqlLogStoresApostrophesAsWrittenAndLogsFailures()
+        Dim f = NewForm()
+        AddSite("codec-a", 2424)
+        OnUi(Sub()
+                 f.DGV.Rows.Add({"0"})
+                 f.DGV.Rows(0).Cells("dgv_systemName").Value = "O'Brien's Room"
+             End Sub)
+        CType(GetF(f, "siteActive"), Boolean())(0) = True
+        CallOn(f, "Timer_XML_Tick", Nothing, EventArgs.Empty)
+        Dim row = Rows("select * from vtc_m2").Single()
+        Assert.Equal("O'Brien's Room", row("System_Name"))
+        Assert.Equal("---", row("Call_Rate_Rx"))
+        ' On a later start the table exists: the failure is only logged.
+        CallOn(f, "BuildSQLTable")
+        Assert.Contains("SQL_Execute failure:", File.ReadAllText(Dir & "/stamp.log"))
+        OnUi(Sub() f.Dispose())
+    End Sub
+
+    <Fact>
+    Public Sub FadeMeChangesOpacityOnlyWithAutoFade()
+        Dim f = NewForm()
+        CallOn(f, "FadeMe", 0.4)
+        Assert.Equal(1.0, OnUi(Function() f.Opacity))
+        Settings.AutoFade = True
+        CallOn(f, "FadeMe", 0.4)
+        Assert.Equal(0.4, OnUi(Function() f.Opacity), 2)
+        OnUi(Sub() f.Dispose())
     End Sub
 End Class
