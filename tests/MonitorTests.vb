@@ -121,7 +121,10 @@ Public Class MonitorTests
                  f.DGV.Rows(0).Cells("dgv_systemName").Value = "O'Brien's Room"
              End Sub)
         CType(GetF(f, "siteActive"), Boolean())(0) = True
+        SetF(f, "Debug_Show_Flag", True)
         CallOn(f, "Timer_XML_Tick", Nothing, EventArgs.Empty)
+        ' In debug mode the statement is also listed in the debug window.
+        Assert.StartsWith("Insert into vtc_m2 values ('0','", OnUi(Function() CStr(Forms().debug_output.lb_debug.SelectedItem)))
         Dim row = Rows("select * from vtc_m2").Single()
         Assert.Equal("O'Brien's Room", row("System_Name"))
         Assert.Equal("---", row("Call_Rate_Rx"))

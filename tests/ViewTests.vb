@@ -164,6 +164,36 @@ Public Class ViewTests
         OnUi(Sub() f.Dispose())
     End Sub
 
+    ''' <summary>Holds Ctrl down as Mono's X11 keyboard state, which Control.ModifierKeys reads, has it.</summary>
+    Private Shared Sub HoldCtrl(down As Boolean)
+        Dim x11 = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+        Dim keyboard = x11.GetField("Keyboard", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        CType(GetF(keyboard, "key_state_table"), Byte())(17) = If(down, CByte(&H80), CByte(0))
+    End Sub
+
+    <Fact>
+    Public Sub CtrlPlusAndMinusChangeTheFontSizeDownToFive()
+        Dim f = NewForm(Sub() Settings.DGVFont = 6)
+        Dim press = Sub(key As Keys) CallOn(f, "DGV_KeyDown", f.DGV, New KeyEventArgs(key Or Keys.Control))
+        HoldCtrl(True)
+        Try
+            press(Keys.Oemplus)
+            Assert.Equal(7, Settings.DGVFont)
+            Assert.Equal(7.0F, OnUi(Function() f.DGV.DefaultCellStyle.Font.Size))
+            press(Keys.OemMinus)
+            press(Keys.OemMinus)
+            press(Keys.OemMinus)
+            Assert.Equal(5, Settings.DGVFont)
+            Assert.Equal("5 Font Size", OnUi(Function() f.tssFontSize.Text))
+        Finally
+            HoldCtrl(False)
+        End Try
+        ' Without Ctrl the keys change nothing.
+        press(Keys.Oemplus)
+        Assert.Equal(5, Settings.DGVFont)
+        OnUi(Sub() f.Dispose())
+    End Sub
+
     <Fact>
     Public Sub ClosingAsksToSaveChangedSitesClosesTheXmlAndStoresTheWindowSize()
         Dim f = NewForm()
