@@ -26,8 +26,8 @@ Partial Public Class Form1
             For i = 0 To sitecount - 1
                 If siteActive(i) = True Then ActiveCalls += 1
                 ' Dead workers are restarted only for visible rows that are not bypassed, so a
-                ' hidden site stays down until it is shown again. DoEvents paints the pink flash before the new thread
-                ' starts.
+                ' hidden site stays down until it is shown again. DoEvents paints the pink flash
+                ' before the new thread starts.
                 If Me.myThread(i).IsAlive = False Then
                     If Me.DGV.Rows(i).Visible = True AndAlso Not siteBypass(i) Then
                         DGV.Rows(i.ToString).DefaultCellStyle.BackColor = Color.Pink
