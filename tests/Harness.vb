@@ -62,9 +62,7 @@ Friend Module Harness
     End Function
 
     Public Function GetF(o As Object, name As String) As Object
-        Dim f = o.GetType().GetField(name, Any)
-        If f IsNot Nothing Then Return f.GetValue(o)
-        Return o.GetType().GetProperty(name, Any).GetValue(o)
+        Return o.GetType().GetField(name, Any).GetValue(o)
     End Function
 
     Public Sub SetF(o As Object, name As String, value As Object)
@@ -147,11 +145,12 @@ Friend Module Harness
     End Sub
 
     ''' <summary>
-    ''' Starts the monitor loop (StartProcess) on the UI thread; Stop ends it and its workers.
+    ''' Starts the monitor loop (StartProcess) on the UI thread and waits until it runs; StopMonitor
+    ''' ends it and its workers.
     ''' </summary>
     Public Sub StartMonitor(f As Form1)
         Post(Sub() CallOn(f, "StartProcess"))
-        WaitFor("monitor started", Function() Not CBool(GetF(f, "Terminate")))
+        WaitFor("monitor started", Function() f.Timer_XML.Enabled)
     End Sub
 
     Public Sub StopMonitor(f As Form1)
