@@ -105,8 +105,8 @@ Partial Public Class Form1
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' This stamp names the session folder and every file written for this run, so all outputs
-        ' of one session share it. The hh field is a 12-hour clock.
-        Me.ProgramStartTime = Format(Date.Now, "yyyyMMddhhmmssf")
+        ' of one session share it.
+        Me.ProgramStartTime = Format(Date.Now, "yyyyMMddHHmmssf")
         ' Holding Ctrl+Alt at launch clears all saved settings before the run count goes up. The
         ' same keys also trigger the MaxSite and Ctrl-only AutoStart checks further down.
         If My.Computer.Keyboard.AltKeyDown AndAlso My.Computer.Keyboard.CtrlKeyDown Then

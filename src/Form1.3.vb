@@ -269,7 +269,7 @@ Partial Public Class Form1
                                 DGV.Rows(indx).Cells("dgvSpeed").Value = parts(4).ToString
                                 DGV.Rows(indx).Cells("dgvFE").Value = parts(2).ToString & " \ " & parts(3).ToString
 
-                            Case parts(5).Contains("connecting")
+                            Case parts(5).Contains("connecting") AndAlso Not parts(5).Contains("disconnecting")
                                 oldSitePacketLoss(indx) = 0
                                 DGV.Rows(indx).DefaultCellStyle.BackColor = Color.Yellow
                                 DGV.Rows(indx).Cells("dgvSpeed").Value = parts(4).ToString

@@ -238,7 +238,7 @@ Partial Public Class Form1
                     If ex.Message.Contains("connection was forcibly closed") Then
                         'An existing connection was forcibly closed by the remote host
                         ATLB2(Which, "|" & Which.ToString & "|2|:forcibly Closed | ")
-                        Exit Sub
+                        Exit While
                     Else
                         If siteActive(Which) = True Then
                             Writer.WriteLine("netstats" & vbCrLf)
@@ -502,19 +502,28 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PasswordToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PasswordToolStripMenuItem.Click
-        My.Settings.GlobalPassword = InputBox("Please enter the Global Password that will be used to connect to all systems", "Global Password", My.Settings.GlobalPassword)
+        Dim password As String = InputBox("Please enter the Global Password that will be used to connect to all systems", "Global Password", My.Settings.GlobalPassword)
+        If password <> "" Then
+            My.Settings.GlobalPassword = password
+        End If
         setToolTips()
         My.Settings.Save()
     End Sub
 
     Private Sub UserIDToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UserIDToolStripMenuItem.Click
-        My.Settings.GlobalUserID = InputBox("Please enter User Name to connect with (admin)", "Global User Name", My.Settings.GlobalUserID)
+        Dim userID As String = InputBox("Please enter User Name to connect with (admin)", "Global User Name", My.Settings.GlobalUserID)
+        If userID <> "" Then
+            My.Settings.GlobalUserID = userID
+        End If
         setToolTips()
         My.Settings.Save()
     End Sub
 
     Private Sub PortNumberToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PortToolStripMenuItem.Click
-        My.Settings.GlobalPort = CInt(InputBox("Please enter Port number to connect with (22/24)", "Global Port Number", My.Settings.GlobalPort))
+        Dim port As String = InputBox("Please enter Port number to connect with (22/24)", "Global Port Number", My.Settings.GlobalPort)
+        If IsNumeric(port) Then
+            My.Settings.GlobalPort = CInt(port)
+        End If
         setToolTips()
         My.Settings.Save()
     End Sub

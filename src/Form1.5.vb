@@ -81,7 +81,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CopyTextToClipboardToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyTextToClipboardToolStripMenuItem.Click
-        My.Computer.Clipboard.SetText(CStr(DGV.CurrentCell.Value))
+        If CStr(DGV.CurrentCell.Value) <> "" Then My.Computer.Clipboard.SetText(CStr(DGV.CurrentCell.Value))
     End Sub
 
 
@@ -514,7 +514,7 @@ Partial Public Class Form1
 
     Private Sub DefaultFontSizeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DefaultFontSizeToolStripMenuItem.Click
         Dim fontSize As String = InputBox("Please enter the default Font Size that will be used to connect to all systems.", "Default Font Size", CStr(My.Settings.DGVFont))
-        If IsNumeric(fontSize) Then
+        If IsNumeric(fontSize) AndAlso CInt(fontSize) > 0 Then
             My.Settings.DGVFont = CInt(fontSize)
         End If
         setToolTips()

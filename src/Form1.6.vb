@@ -45,7 +45,7 @@ Partial Public Class Form1
     Private Sub Timer_XML_Tick(sender As Object, e As EventArgs) Handles Timer_XML.Tick
         Dim DGVr(MaxSite) As DataGridViewRow
         Dim time_s As String
-        time_s = Format(Date.Now, "yyyy-MM-dd hh:mm:ss.ff")
+        time_s = Format(Date.Now, "yyyy-MM-dd HH:mm:ss.ff")
         Dim I_Row As Integer
 
         Dim sSiteConfig As String = ""
@@ -169,7 +169,7 @@ Partial Public Class Form1
                 End If
 
                 'filter out the junk sites and dont' put in SQL
-                If (csvOutString.Split(",").Length >= 64) Then
+                If (csvOutString.Split(",").Length - If(experimentalFlag, 0, 1) >= 64) Then
                     ' This drops the trailing comma before the closing parenthesis.
                     SQL_String = SQL_String.Substring(0, SQL_String.Length - 1)
                     SQL_String = SQL_String & ")"
@@ -197,7 +197,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub XML_Output_Single(r As Integer)
         Dim time_s As String
-        time_s = Format(Date.Now, "yyyy-MM-dd hh:mm:ss.ff")
+        time_s = Format(Date.Now, "yyyy-MM-dd HH:mm:ss.ff")
 
         Dim xmlOutString As String = "<XML_Site>"
         Dim csvOutString As String = ""
@@ -290,7 +290,7 @@ Partial Public Class Form1
         End If
 
         'filter out the junk sites and dont' put in SQL
-        If (csvOutString.Split(",").Length >= 64) Then
+        If (csvOutString.Split(",").Length - If(experimentalFlag, 0, 1) >= 64) Then
             SQL_String = SQL_String.Substring(0, SQL_String.Length - 1)
             SQL_String = SQL_String & ")"
             SQL_String = SQL_String.Replace("""", "'")
@@ -480,12 +480,11 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
-    ''' The digits of the formatted date are concatenated, giving the yyyyMMddhhmmssff pattern in 16
-    ''' characters. The substring offsets assume one-character separators. hh is the 12-hour clock,
-    ''' so the result carries no AM/PM.
+    ''' The digits of the formatted date are concatenated, giving the yyyyMMddHHmmssff pattern in 16
+    ''' characters. The substring offsets assume one-character separators.
     ''' </summary>
     Public Function SquishTimeStamp(tss As Date) As String
-        Dim tempString As String = Format(tss, "yyyy/MM/dd hh:mm:ss.ff")
+        Dim tempString As String = Format(tss, "yyyy/MM/dd HH:mm:ss.ff")
         Return tempString.Substring(0, 4) + tempString.Substring(5, 2) + tempString.Substring(8, 2) + tempString.Substring(11, 2) + tempString.Substring(14, 2) + tempString.Substring(17, 2) + tempString.Substring(20, 2)
     End Function
 
@@ -507,7 +506,10 @@ Partial Public Class Form1
     Private Sub StatisticsPollTimeoutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles StatisticsPollTimeoutToolStripMenuItem.Click
         ' The value is saved first, and the field is then refreshed from the saved setting so the
         ' running form uses it.
-        My.Settings.TimeOutInCall = InputBox("Please enter Timeout (in MilliSeconds) for gathering Statistics.", "Time Out In Call", My.Settings.TimeOutInCall)
+        Dim timeout As String = InputBox("Please enter Timeout (in MilliSeconds) for gathering Statistics.", "Time Out In Call", My.Settings.TimeOutInCall)
+        If IsNumeric(timeout) Then
+            My.Settings.TimeOutInCall = CInt(timeout)
+        End If
         setToolTips()
         My.Settings.Save()
         TimeOutInCall = Convert.ToInt32(My.Settings.TimeOutInCall)

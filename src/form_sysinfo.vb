@@ -35,7 +35,7 @@ Public Class form_sysinfo
         addColorFlip(New ListViewItem(New String() {"Gatekeeper IP", Form1.gatekeeperip(Form1.currentRow)}))
 
 
-        addColorFlip(New ListViewItem(New String() {"H323 Gatekeeper Information", "v_v_v_v_v_v_v_v_v_v_v_v"}))
+        addColorFlip(New ListViewItem(New String() {"SIP Information", "v_v_v_v_v_v_v_v_v_v_v_v"}))
 
         addColorFlip(New ListViewItem(New String() {"SIP Enabled", Form1.sipenabled(Form1.currentRow)}))
         addColorFlip(New ListViewItem(New String() {"SIP User Name", Form1.sipusername(Form1.currentRow)}))

@@ -60,8 +60,11 @@ Public Class MonitorTests
 
                        ' Session logging: each tick logs the site in a call to the .xml, .csv and vtc_m2.
                        Dim before = Rows("select * from vtc_m2").Count
+                       Dim at = Date.Now
                        CallOn(f, "Timer_XML_Tick", Nothing, EventArgs.Empty)
                        Dim stored = Rows("select * from vtc_m2")
+                       ' Stamps are on the 24-hour clock.
+                       Assert.InRange(Date.ParseExact(stored.Last()("Time_Stamp"), "yyyy-MM-dd HH:mm:ss.ff", Nothing), at.AddSeconds(-1), Date.Now)
                        Assert.Equal(before + 1, stored.Count)
                        Assert.Equal("127.0.0.1:" & codec.Port, stored.Last()("IP_Address"))
                        Assert.Equal("384", stored.Last()("Call_Rate_Tx"))
@@ -78,6 +81,9 @@ Public Class MonitorTests
                        Dim cdr = File.ReadAllLines(Dir & "/stamp.cdr")
                        Assert.Equal(5, cdr.Length)
                        Assert.Contains("connecting,=""384""", cdr(1))
+                       ' The record's key starts with the call's start time, here its own time.
+                       Dim fields = cdr(1).Split(","c)
+                       Assert.Equal(CInt(fields(2).Trim("="c, """"c).Split(":"c)(0)), CInt(fields(0).Substring(10, 2)))
                        Assert.Contains(",disconnected,", cdr(4))
                    End Sub,
                    Sub(f) SetF(f, "TimeOutInCall", 1000))

@@ -12,6 +12,7 @@ Public Class StartTests
             .UseShellExecute = False, .WorkingDirectory = home}
         start.EnvironmentVariables("HOME") = home
         start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim started = Date.Now
         Using p = Process.Start(start)
             Try
                 Dim logs = Path.Combine(home, "Desktop", "VTCM2_Logs")
@@ -24,6 +25,8 @@ Public Class StartTests
                 Thread.Sleep(3000)
                 Dim session = IO.Directory.GetDirectories(logs).Single()
                 Dim stamp = Path.GetFileName(session)
+                ' The session is named by its start time, on the 24-hour clock.
+                Assert.InRange(Date.ParseExact(stamp, "yyyyMMddHHmmssf", Nothing), started.AddSeconds(-1), Date.Now)
                 Assert.Equal({"<?xml version=""1.0"" encoding=""UTF-8""?>", "<VTC_M2_" & stamp & ">"}, File.ReadAllLines(Path.Combine(session, stamp & ".xml")))
                 Assert.StartsWith("Count,Time_Stamp,IP_Address,Site_Port,", File.ReadAllText(Path.Combine(session, stamp & ".csv")).TrimStart(ChrW(&HFEFF)))
                 Assert.StartsWith("Call Identifier, Start Date,", File.ReadAllText(Path.Combine(session, stamp & ".cdr")).TrimStart(ChrW(&HFEFF)))

@@ -53,6 +53,12 @@ Public Class ViewTests
                  f.CopyTextToClipboardToolStripMenuItem.PerformClick()
              End Sub)
         Assert.Equal("codec-a:2424", OnUi(Function() Clipboard.GetText()))
+        ' An empty cell copies nothing.
+        OnUi(Sub()
+                 f.DGV.CurrentCell = f.DGV.Rows(0).Cells("dgv_systemName")
+                 f.CopyTextToClipboardToolStripMenuItem.PerformClick()
+             End Sub)
+        Assert.Equal("codec-a:2424", OnUi(Function() Clipboard.GetText()))
 
         Form1.currentColumn = OnUi(Function() f.DGV.Columns("dgv_systemName").Index)
         OnUi(Sub() f.HideColumnToolStripMenuItem.PerformClick())
@@ -94,6 +100,8 @@ Public Class ViewTests
         Assert.Equal("Currently set to: s3cret", OnUi(Function() f.PasswordToolStripMenuItem.ToolTipText))
         Assert.Equal("Currently set to: operator", OnUi(Function() f.UserIDToolStripMenuItem.ToolTipText))
         Assert.Equal("Currently set to: 2626", OnUi(Function() f.PortToolStripMenuItem.ToolTipText))
+        Answering(Sub() f.PortToolStripMenuItem.PerformClick(), "Cancel")
+        Assert.Equal(2626, Settings.GlobalPort)
         ' AutoStart remembers the site file for the next start.
         SetF(f, "path", Dir & "/")
         SetF(f, "SiteFileName", "mine.csv")
@@ -119,6 +127,8 @@ Public Class ViewTests
         Answering(Sub() f.IdleSiteTimeoutToolStripMenuItem.PerformClick(), "OK:90")
         Assert.Equal(90, Settings.Timeout)
         Answering(Sub() f.StatisticsPollTimeoutToolStripMenuItem.PerformClick(), "OK:9000")
+        Assert.Equal(9000, GetF(f, "TimeOutInCall"))
+        Answering(Sub() f.StatisticsPollTimeoutToolStripMenuItem.PerformClick(), "Cancel")
         Assert.Equal(9000, GetF(f, "TimeOutInCall"))
         Answering(Sub() f.DefaultFontSizeToolStripMenuItem.PerformClick(), "OK:12")
         Assert.Equal(12.0F, OnUi(Function() f.DGV.DefaultCellStyle.Font.Size))
