@@ -81,7 +81,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CopyTextToClipboardToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyTextToClipboardToolStripMenuItem.Click
-        If CStr(DGV.CurrentCell.Value) <> "" Then My.Computer.Clipboard.SetText(CStr(DGV.CurrentCell.Value))
+        If DGV.CurrentCell IsNot Nothing AndAlso CStr(DGV.CurrentCell.Value) <> "" Then My.Computer.Clipboard.SetText(CStr(DGV.CurrentCell.Value))
     End Sub
 
 

@@ -6,7 +6,10 @@ Partial Public Class Form1
     'Required by the Windows Form Designer
 
     Private Sub MaximumFadeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MaximumFadeToolStripMenuItem.Click
-        My.Settings.OpacityMaximum = InputBox("Please enter the maximum fade opacity (0-100)", "Maximum Fade", My.Settings.OpacityMaximum)
+        Dim maximumFade As String = InputBox("Please enter the maximum fade opacity (0-100)", "Maximum Fade", My.Settings.OpacityMaximum)
+        If IsNumeric(maximumFade) Then
+            My.Settings.OpacityMaximum = CInt(maximumFade)
+        End If
         My.Settings.Save()
     End Sub
 

@@ -37,6 +37,8 @@ Public Class ViewTests
         Form1.siteModel(0) = "Group 500"
         Form1.siteSerialNumber(0) = "SN-1"
         Form1.currentRow = 0
+        ' With no rows there is no cell to copy.
+        OnUi(Sub() f.CopyTextToClipboardToolStripMenuItem.PerformClick())
         OnUi(Sub()
                  f.DGV.Rows.Add({"0"})
                  f.DGV.Rows(0).Cells("dgvIPAddress").Value = "codec-a:2424"
@@ -130,6 +132,8 @@ Public Class ViewTests
         Assert.Equal(9000, GetF(f, "TimeOutInCall"))
         Answering(Sub() f.StatisticsPollTimeoutToolStripMenuItem.PerformClick(), "Cancel")
         Assert.Equal(9000, GetF(f, "TimeOutInCall"))
+        Answering(Sub() f.MaximumFadeToolStripMenuItem.PerformClick(), "Cancel")
+        Assert.Equal(100, Settings.OpacityMaximum)
         Answering(Sub() f.DefaultFontSizeToolStripMenuItem.PerformClick(), "OK:12")
         Assert.Equal(12.0F, OnUi(Function() f.DGV.DefaultCellStyle.Font.Size))
         Assert.Equal("12 Font Size", OnUi(Function() f.tssFontSize.Text))
