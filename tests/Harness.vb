@@ -185,8 +185,11 @@ Friend Module Harness
                                               Thread.Sleep(100)
                                           Loop
                                       End Sub)
-        OnUi(handler)
-        done = True
+        Try
+            OnUi(handler)
+        Finally
+            done = True
+        End Try
         answerer.Wait(20000)
         Return captions
     End Function
