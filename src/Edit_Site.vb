@@ -29,7 +29,7 @@ Public Class Edit_Site
     ''' Defaults filled in at load are saved into the row as well. Column 0, the IP address, is
     ''' never written back.
     ''' </summary>
-    Private Sub btn_Site_AddSite_Click(sender As Object, e As EventArgs) Handles btn_Site_Update.Click
+    Private Sub btn_Site_Update_Click(sender As Object, e As EventArgs) Handles btn_Site_Update.Click
         Form1.mySites(Form1.currentRow, 3) = tb_Site_Password.Text
         Form1.mySites(Form1.currentRow, 2) = tb_Site_UserName.Text
         Form1.mySites(Form1.currentRow, 1) = tb_Site_Port.Text

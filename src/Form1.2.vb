@@ -176,7 +176,7 @@ Partial Public Class Form1
         DGV.RowHeadersVisible = False
         buildMenu(DGV, "All Columns")
 
-        LoadSettings(DGV, "ColumnOrder")
+        LoadColumnSettings(DGV, "ColumnOrder")
 
         'visibility section
         If (My.Settings.DefaultVisibility <> "") Then AllColumnsDefault = My.Settings.DefaultVisibility
@@ -317,29 +317,29 @@ Partial Public Class Form1
                         MsgBox("This version of VTC-Monitor2 Is limited to " + MaxSite.ToString + " systems listed in the Site file.  If you need to be able to monitor more, please contact Sam Rivera @ sam.rivera@contact.example" + vbNewLine + vbNewLine + "VTC-Monitor2 will now terminate.  Please adjust the number of sites in your file to be " + MaxSite.ToString + " Or less.")
                         End
                     End If
-                    Dim currentRow As String() = MyReader.ReadFields()
+                    Dim fields As String() = MyReader.ReadFields()
                     ' Any ":port" typed in the first column is dropped; the port always comes from
                     ' the fourth column or GlobalPort. For example, "codec1:2323,admin,pw" is
                     ' stored as "codec1:" plus GlobalPort.
-                    If (currentRow(0).Contains(":")) Then ' checking for a colon to separate IP and non standard port.
-                        currentRow(0) = currentRow(0).Substring(0, currentRow(0).IndexOf(":"))
+                    If (fields(0).Contains(":")) Then ' checking for a colon to separate IP and non standard port.
+                        fields(0) = fields(0).Substring(0, fields(0).IndexOf(":"))
                     End If
                     ' The fourth column, when present, supplies both the key's port and
                     ' mySites(,1).
-                    mySites(sitecount, 0) = currentRow(0) + ":" + If(currentRow.Length > 3, currentRow(3), CStr(My.Settings.GlobalPort))
-                    mySites(sitecount, 11) = currentRow(0)
-                    If currentRow.Length > 1 Then
-                        mySites(sitecount, 2) = currentRow(1)
+                    mySites(sitecount, 0) = fields(0) + ":" + If(fields.Length > 3, fields(3), CStr(My.Settings.GlobalPort))
+                    mySites(sitecount, 11) = fields(0)
+                    If fields.Length > 1 Then
+                        mySites(sitecount, 2) = fields(1)
                     Else
                         mySites(sitecount, 2) = My.Settings.GlobalUserID
                     End If
-                    If currentRow.Length > 2 Then
-                        mySites(sitecount, 3) = currentRow(2)
+                    If fields.Length > 2 Then
+                        mySites(sitecount, 3) = fields(2)
                     Else
                         mySites(sitecount, 3) = My.Settings.GlobalPassword
                     End If
-                    If currentRow.Length > 3 Then
-                        mySites(sitecount, 1) = currentRow(3)
+                    If fields.Length > 3 Then
+                        mySites(sitecount, 1) = fields(3)
                     Else
                         mySites(sitecount, 1) = My.Settings.GlobalPort
                     End If

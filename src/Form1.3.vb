@@ -45,19 +45,19 @@ Partial Public Class Form1
             ' and decrements made further down are overwritten by the next recount before this
             ' label is set again.
             TSS_ActiveCalls.Text = ActiveCalls & " Active Calls"
-            Dim Stuff As String
+            Dim queueLine As String
             ' Only one message is taken per pass. queueData is Public Shared and is read here only
             ' while holding its SyncRoot, so anything adding to it must take the same lock.
             SyncLock queueData.SyncRoot
-                If queueData.Count > 0 Then Stuff = queueData.Dequeue Else Stuff = ""
+                If queueData.Count > 0 Then queueLine = queueData.Dequeue Else queueLine = ""
             End SyncLock
             ' A new site is written at index sitecount, so mySites and every per-site array must
             ' already be sized beyond the current count. sitecount is raised only after startSite,
-            ' so the restart loop first sees the new site on the next pass. Clearing Stuff keeps
+            ' so the restart loop first sees the new site on the next pass. Clearing queueLine keeps
             ' this message out of the parsing below.
-            If Stuff.Contains("|Add New Site|") Then
-                My.Computer.FileSystem.WriteAllText(logFileName, Stuff & vbCrLf, True)
-                Dim Parts() As String = Stuff.Split("|")
+            If queueLine.Contains("|Add New Site|") Then
+                My.Computer.FileSystem.WriteAllText(logFileName, queueLine & vbCrLf, True)
+                Dim Parts() As String = queueLine.Split("|")
                 ' put it in the Myvalues
                 mySites(sitecount, 0) = Parts(2) & ":" & Parts(3)   ' ip address and port
                 mySites(sitecount, 2) = Parts(4) ' profile name
@@ -66,25 +66,25 @@ Partial Public Class Form1
                 mySites(sitecount, 11) = Parts(2)
                 startSite(sitecount)
                 sitecount += 1
-                Stuff = ""
+                queueLine = ""
 
             End If
-            If Stuff <> "" Then
+            If queueLine <> "" Then
 
-                gmlogx("Got: " & Stuff)
+                gmlogx("Got: " & queueLine)
 
                 Dim starttime As Date = TimeOfDay
                 Try
-                    My.Computer.FileSystem.WriteAllText(logFileName, Stuff & vbCrLf, True)
+                    My.Computer.FileSystem.WriteAllText(logFileName, queueLine & vbCrLf, True)
                 Catch ex As Exception
                     gmlogx("StartProcess write failure.")
                 End Try
-                debug_output.lb_queue.Items.Add("FQ: " & Stuff)
+                debug_output.lb_queue.Items.Add("FQ: " & queueLine)
                 debug_output.lb_queue.SelectedIndex = debug_output.lb_queue.Items.Count - 1
 
                 ' Pieces(1) is the site index and is converted to Integer implicitly, so a
                 ' non-numeric value throws. Pieces(2) is the payload parsed below.
-                Dim Pieces() As String = Stuff.Split("|")
+                Dim Pieces() As String = queueLine.Split("|")
                 ' format of data stuff is x|x|y|y  where: time | site ID | split  | split 
                 Dim thisone As Integer = Pieces(1)
                 ' parts is split before Pieces(2) is trimmed, so parts(0) can still carry a
@@ -160,16 +160,16 @@ Partial Public Class Form1
                         ' NEW    tvj: dc:POLYCOM HDX 8000 rsid:1e62c5fd0 ccaps:rrm-dense(69f2) 
                         'write to status line
                         'if the device name or rsid has a space in it, change the space to -
-                        Dim devs As Integer = Pieces(2).IndexOf(" dc:")
+                        Dim dcIndex As Integer = Pieces(2).IndexOf(" dc:")
                         ' All three markers must be present, in the order dc, rsid, ccaps, or an
                         ' IndexOf returns -1 and the Substring calls throw. "dc:POLYCOM HDX 8000"
                         ' becomes "dc:POLYCOM-HDX-8000", so the device name is one space-free
                         ' token.
-                        Dim rsid As Integer = Pieces(2).IndexOf(" rsid:")
-                        Dim sys As Integer = Pieces(2).IndexOf(" ccaps:")
-                        Dim DevChanged As String = Pieces(2).Substring(devs + 4, rsid - devs - 4).Replace(" ", "-")
-                        Dim rsidChanged As String = Pieces(2).Substring(rsid + 6, sys - rsid - 6).Replace(" ", "-")
-                        Pieces(2) = Pieces(2).Substring(0, devs) & " dc:" & DevChanged & " rsid:" & rsidChanged & Pieces(2).Substring(sys)
+                        Dim rsidIndex As Integer = Pieces(2).IndexOf(" rsid:")
+                        Dim ccapsIndex As Integer = Pieces(2).IndexOf(" ccaps:")
+                        Dim DevChanged As String = Pieces(2).Substring(dcIndex + 4, rsidIndex - dcIndex - 4).Replace(" ", "-")
+                        Dim rsidChanged As String = Pieces(2).Substring(rsidIndex + 6, ccapsIndex - rsidIndex - 6).Replace(" ", "-")
+                        Pieces(2) = Pieces(2).Substring(0, dcIndex) & " dc:" & DevChanged & " rsid:" & rsidChanged & Pieces(2).Substring(ccapsIndex)
 
                         Stats_Process(Pieces(2), mySites(thisone, 0), thisone)
 
@@ -245,7 +245,7 @@ Partial Public Class Form1
                 If parts.Length > 8 Then
                     ' callinfo:1:modern:tvp tvan clear xmtmeter params 6000
                     Dim indx As Integer = Pieces(1)
-                    If Stuff.Contains("system is not in a call") Then
+                    If queueLine.Contains("system is not in a call") Then
                         ' new format changes dropping the command echo to just the data.
                     End If
                     ' The parts.Length > 8 guard above makes parts(8) safe to read in both
@@ -316,14 +316,14 @@ Partial Public Class Form1
                         ' 8 =QLTY          :
                         ' 9 =Q.931        10 :
 
-                        Dim timestamp As Integer
+                        Dim callNumber As Integer
                         ' The call number doubles as the second index into CallStartTime, so it
                         ' must stay below that dimension's bound. A non-numeric value falls back
                         ' to slot 0, which every such call then shares.
                         If IsNumeric(parts(3)) Then
-                            timestamp = CInt(parts(3))
+                            callNumber = CInt(parts(3))
                         Else
-                            timestamp = 0
+                            callNumber = 0
                         End If
 
                         ' This one flags the calls when we see them start
@@ -334,11 +334,11 @@ Partial Public Class Form1
                             ' held before, or Date's default, and the duration below is measured
                             ' from that.
                             Case parts(6).Equals("ringing")
-                                CallStartTime(site, timestamp) = timeNow
+                                CallStartTime(site, callNumber) = timeNow
                                 XML_Output_Single(site)
 
                             Case parts(6).Equals("connecting") AndAlso parts(2).Equals("outgoing")
-                                CallStartTime(site, timestamp) = timeNow
+                                CallStartTime(site, callNumber) = timeNow
                                 XML_Output_Single(site)
 
                             Case Else
@@ -346,14 +346,14 @@ Partial Public Class Form1
                         End Select
 
                         ' This is for the dgv one, for "duration"
-                        Dim duration As TimeSpan = Now() - CallStartTime(site, timestamp)
+                        Dim duration As TimeSpan = Now() - CallStartTime(site, callNumber)
 
                         ' Builds one CSV record. The first field is a key made of the squished
                         ' start time, the site address with its dots removed, and the call number.
                         ' The ="..." wrapper keeps spreadsheet programs from turning it into a
                         ' number.
                         cs = "="""             'expected session start date/time
-                        cs &= SquishTimeStamp(CallStartTime(site, timestamp))
+                        cs &= SquishTimeStamp(CallStartTime(site, callNumber))
                         cs &= LeadingZerosIPaddress(mySites(site, 0)).Replace(".", "")
                         cs &= parts(3) & """"
 

@@ -20,7 +20,7 @@ Partial Public Class Form1
         Dim line As String
         Dim toks() As String
 
-        Dim talkListen As Integer = 0
+        Dim totalCalls As Integer = 0
 
         client.ReceiveTimeout = My.Settings.Timeout * 1000 * socketTimeOut
         client.SendTimeout = My.Settings.Timeout * 1000 * socketTimeOut
@@ -151,9 +151,9 @@ Partial Public Class Form1
                             ATLB2(Which, "|" & Which.ToString & "|" & line & "|")
 
                         Case line.StartsWith("Total Calls:")
-                            talkListen = CInt(line.Substring(21))
-                            CallCount(Which) = CInt(talkListen.ToString)
-                            siteCallCount(Which) = CInt(talkListen.ToString)
+                            totalCalls = CInt(line.Substring(21))
+                            CallCount(Which) = CInt(totalCalls.ToString)
+                            siteCallCount(Which) = CInt(totalCalls.ToString)
 
                         Case line.StartsWith("Model:")
                             siteModel(Which) = line.Substring(21)

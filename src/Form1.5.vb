@@ -274,7 +274,7 @@ Partial Public Class Form1
         Return save
     End Function
 
-    Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SaveProfile(sender As Object, e As EventArgs)
 
         My.Settings.DGVVisibility = SaveColumns(DGV)
         SaveColumnSettings(DGV, "ColumnOrder")
@@ -317,7 +317,7 @@ Partial Public Class Form1
         Next
         My.Settings.Save()
     End Sub
-    Private Sub LoadSettings(dgv As DataGridView, co As String)
+    Private Sub LoadColumnSettings(dgv As DataGridView, co As String)
         ' A bad number or a list longer than the grid stops here silently. Columns already moved
         ' keep their new positions.
         Try
@@ -409,19 +409,19 @@ Partial Public Class Form1
         dgv.Rows(which).Cells("dgv_ccaps").Value = clearCell
     End Sub
 
-    Private Sub RemoteSiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoveSiteToolStripMenuItem.Click, RemoveSiteToolStripMenuItem1.Click
+    Private Sub RemoveSiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoveSiteToolStripMenuItem.Click, RemoveSiteToolStripMenuItem1.Click
         Try
-            Dim cell As Integer = DGV.CurrentCell.RowIndex
+            Dim row As Integer = DGV.CurrentCell.RowIndex
 
-            Dim PopUpResponse As MsgBoxResult = (MsgBox("Are you sure you want to remove site: " + DGV.Rows(cell).Cells("dgvIPAddress").Value + " " + vbCrLf, vbYesNo, "VTC-Monitor v" + version))
+            Dim PopUpResponse As MsgBoxResult = (MsgBox("Are you sure you want to remove site: " + DGV.Rows(row).Cells("dgvIPAddress").Value + " " + vbCrLf, vbYesNo, "VTC-Monitor v" + version))
 
             Select Case PopUpResponse
                 Case MsgBoxResult.Yes
                     ' The row is hidden, not deleted, so row indices stay aligned with mySites and
                     ' myThread. Save Sites writes only visible rows, so the site drops out of the
                     ' next saved file.
-                    DGV.Rows(cell).Visible = False
-                    myThread(cell).Abort()
+                    DGV.Rows(row).Visible = False
+                    myThread(row).Abort()
                     SitesDirtyFlag = True
                 Case MsgBoxResult.No
                     Exit Sub
@@ -495,10 +495,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub IdleSiteTimeoutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IdleSiteTimeoutToolStripMenuItem.Click
-        Dim g As String = InputBox("Please enter the Idle Site Timeout that will be used to connect to all systems.", "Idle Site Timeout", My.Settings.Timeout.ToString())
+        Dim idleTimeout As String = InputBox("Please enter the Idle Site Timeout that will be used to connect to all systems.", "Idle Site Timeout", My.Settings.Timeout.ToString())
 
-        If IsNumeric(g) Then
-            My.Settings.Timeout = CInt(g)
+        If IsNumeric(idleTimeout) Then
+            My.Settings.Timeout = CInt(idleTimeout)
         End If
 
         ' The 60-second floor is applied to the stored value even when the input was not numeric.

@@ -13,8 +13,8 @@ Partial Public Class Form1
         My.Settings.Save()
     End Sub
 
-    Private Sub FadeMe(ByVal o As Double)
-        If My.Settings.AutoFade Then Me.Opacity = o
+    Private Sub FadeMe(ByVal opacity As Double)
+        If My.Settings.AutoFade Then Me.Opacity = opacity
     End Sub
 
     Private Sub askForEmail()
@@ -26,7 +26,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub SaveProfileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveProfileToolStripMenuItem.Click
-        SaveToolStripMenuItem_Click(sender, e)
+        SaveProfile(sender, e)
     End Sub
 
     Private Sub BypassSiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BypassSiteToolStripMenuItem.Click
@@ -52,8 +52,8 @@ Partial Public Class Form1
         Dim I_Row As Integer
 
         Dim sSiteConfig As String = ""
-        For Each rows As DataGridViewRow In DGV.Rows
-            DGVr(I_Row) = rows
+        For Each row As DataGridViewRow In DGV.Rows
+            DGVr(I_Row) = row
             I_Row += 1
         Next
 
@@ -207,25 +207,25 @@ Partial Public Class Form1
         Dim sSiteConfig As String = ""
         Dim SQL_String As String = "Insert into " + VTC_M2_Table + " values ("
 
-        Dim rows As DataGridViewRow = DGV.Rows(r)
+        Dim row As DataGridViewRow = DGV.Rows(r)
 
         Dim ColumnCount As Integer = 0
         Dim XmlColCounter As Integer = 0
 
         For I = 0 To DGV.ColumnCount - 1
-            If (rows.Cells(I).Value Is Nothing) Then
+            If (row.Cells(I).Value Is Nothing) Then
                 If DGV.Columns(I).HeaderText.Contains("Tx/Rx") Then
-                    rows.Cells(I).Value = "---/---"
+                    row.Cells(I).Value = "---/---"
                 Else
-                    rows.Cells(I).Value = "---"
+                    row.Cells(I).Value = "---"
                 End If
             End If
 
             If ColumnHeaders(I).Contains("Time_Stamp") Then
-                rows.Cells(I).Value = time_s
+                row.Cells(I).Value = time_s
             End If
 
-            Dim temp As String = rows.Cells(I).Value
+            Dim temp As String = row.Cells(I).Value
 
             Select Case True
                 Case DGV.Columns(I).HeaderText.Contains("Encryption")
@@ -496,8 +496,8 @@ Partial Public Class Form1
     ''' output routines.
     ''' </summary>
     Private Sub ExperimentalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExperimentalToolStripMenuItem.Click
-        Dim responce As String = InputBox("What is the magic password? ")
-        If responce.Equals("garymmt") Then
+        Dim response As String = InputBox("What is the magic password? ")
+        If response.Equals("garymmt") Then
             MsgBox("You got it right, now, do you know what you just did?")
             experimentalFlag = True
         Else

@@ -121,7 +121,7 @@ Friend Module Harness
                         CallOn(f, "GrabAllHeadertoDictionary")
                         CallOn(f, "BuildSQLTable")
                         CallOn(f, "buildMenu", f.DGV, "All Columns")
-                        CallOn(f, "LoadSettings", f.DGV, "ColumnOrder")
+                        CallOn(f, "LoadColumnSettings", f.DGV, "ColumnOrder")
                         Dim views = CType(GetF(f, "AllColumnsDictionary"), Dictionary(Of String, String))
                         CallOn(f, "LoadColumnVisibility", f.DGV, f.AllColumnsToolStripMenuItem, CStr(GetF(f, "AllColumnsDefault")))
                         views.Add("Hide", CStr(CallOn(f, "buildHide", "false")))
