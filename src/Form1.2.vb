@@ -201,7 +201,7 @@ Partial Public Class Form1
         SelectionTimeOut = My.Settings.SelectedRowTimeout
         MakeSoundOnCallToolStripMenuItem.Checked = My.Settings.SoundOnCall
         EnableSavingCallStatsToolStripMenuItem.Checked = My.Settings.SaveStats
-        DGV.DefaultCellStyle.Font = New Font(DGV.DefaultCellStyle.Font.FontFamily, CSng(My.Settings.DGVFont), FontStyle.Regular)
+        DGV.DefaultCellStyle.Font = New Font(DGV.DefaultCellStyle.Font.FontFamily, My.Settings.DGVFont, FontStyle.Regular)
 
         WindowOnTopToolStripMenuItem.Checked = My.Settings.TopMostFlag
         TopMost = My.Settings.TopMostFlag
@@ -374,17 +374,16 @@ Partial Public Class Form1
         myThread(mySite) = New System.Threading.Thread(AddressOf GetTelnet)
         myThread(mySite).Start(mySite)
         DGV.Rows.Add({mySite.ToString})
-        ' Rows.Item is given the site number as a string, which is converted to a row index, so
-        ' row N must belong to site N: sites have to be started in order 0, 1, 2… on an empty
-        ' grid.
-        DGV.Rows.Item(mySite.ToString).Cells.Item("dgvIPAddress").Value = mySites(mySite, 0).ToString
-        DGV.Rows.Item(mySite.ToString).Cells.Item("dgvSitePort").Value = mySites(mySite, 1).ToString
+        ' Rows.Item is given the site number as the row index, so row N must belong to site N:
+        ' sites have to be started in order 0, 1, 2… on an empty grid.
+        DGV.Rows.Item(mySite).Cells.Item("dgvIPAddress").Value = mySites(mySite, 0)
+        DGV.Rows.Item(mySite).Cells.Item("dgvSitePort").Value = mySites(mySite, 1)
         Try
             ' The key is "host:port" from mySites(,0). A second site with the same key makes Add
             ' throw, which is swallowed, so both dictionaries keep the first site's entries while
             ' this site still gets its own row and worker.
-            dictSites.Add(mySites(mySite, 0).ToString, mySite)
-            dictRows.Add(mySites(mySite, 0).ToString, DGV.Rows(dictSites(mySites(mySite, 0).ToString)))
+            dictSites.Add(mySites(mySite, 0), mySite)
+            dictRows.Add(mySites(mySite, 0), DGV.Rows(dictSites(mySites(mySite, 0))))
         Catch ex As Exception
 
         End Try

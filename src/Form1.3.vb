@@ -30,13 +30,13 @@ Partial Public Class Form1
                 ' before the new thread starts.
                 If Me.myThread(i).IsAlive = False Then
                     If Me.DGV.Rows(i).Visible = True AndAlso Not siteBypass(i) Then
-                        DGV.Rows(i.ToString).DefaultCellStyle.BackColor = Color.Pink
+                        DGV.Rows(i).DefaultCellStyle.BackColor = Color.Pink
                         My.Application.DoEvents()
                         ' Each worker gets its site index as its start argument. This is the same
                         ' index used for the grid row and the per-site arrays.
                         myThread(i) = New Thread(AddressOf GetTelnet)
                         myThread(i).Start(i)
-                        DGV.Rows(i.ToString).DefaultCellStyle.BackColor = Color.White
+                        DGV.Rows(i).DefaultCellStyle.BackColor = Color.White
                         My.Application.DoEvents()
                     End If
                 End If
@@ -73,7 +73,6 @@ Partial Public Class Form1
 
                 gmlogx("Got: " & queueLine)
 
-                Dim starttime As Date = TimeOfDay
                 Try
                     My.Computer.FileSystem.WriteAllText(logFileName, queueLine & vbCrLf, True)
                 Catch ex As Exception
@@ -91,8 +90,8 @@ Partial Public Class Form1
                 ' leading space; that is why it is trimmed before being compared with "callinfo".
                 Dim parts() As String = Pieces(2).Split(":")
                 Pieces(2) = LTrim(Pieces(2))
-                DGV.Rows(thisone).Cells("dgvCount").Value = CallCount(Pieces(1))
-                DGV.Rows(thisone).Cells("dgv_Call_ID").Value = mySites(Pieces(1), 7)
+                DGV.Rows(thisone).Cells("dgvCount").Value = CallCount(thisone)
+                DGV.Rows(thisone).Cells("dgv_Call_ID").Value = mySites(thisone, 7)
 
                 'which one is this, "call", "tvp:", "tctp:", "tvru:", "tapl:", "tcr:", "tcfr:", "tvj:"
                 Select Case True
@@ -253,8 +252,8 @@ Partial Public Class Form1
                     ' the state, 7 the direction and 8 the Q.931 text.
                     If LTrim(parts(0)) = "callinfo" Then
                         DGV.Rows(indx).Cells("dgvStatus").Value = parts(5)
-                        DGV.Rows(indx).Cells("dgvIO").Value = parts(7).ToString
-                        mySites(indx, 17) = parts(8).ToString   'q931 message
+                        DGV.Rows(indx).Cells("dgvIO").Value = parts(7)
+                        mySites(indx, 17) = parts(8)   'q931 message
 
                         ' Order matters here: "disconnected" also contains "connected", so it has
                         ' to be tested before the connected case or a call that has ended would be
@@ -266,25 +265,25 @@ Partial Public Class Form1
                                 DGV.Rows(indx).Cells("dgv_ppktloss").Style.BackColor = Color.White
                                 mySites(indx, 12) = "Disconnected"
                                 mySites(indx, 16) = ""
-                                DGV.Rows(indx).Cells("dgvSpeed").Value = parts(4).ToString
-                                DGV.Rows(indx).Cells("dgvFE").Value = parts(2).ToString & " \ " & parts(3).ToString
+                                DGV.Rows(indx).Cells("dgvSpeed").Value = parts(4)
+                                DGV.Rows(indx).Cells("dgvFE").Value = parts(2) & " \ " & parts(3)
 
                             Case parts(5).Contains("connecting") AndAlso Not parts(5).Contains("disconnecting")
                                 oldSitePacketLoss(indx) = 0
                                 DGV.Rows(indx).DefaultCellStyle.BackColor = Color.Yellow
-                                DGV.Rows(indx).Cells("dgvSpeed").Value = parts(4).ToString
-                                DGV.Rows(indx).Cells("dgvFE").Value = parts(2).ToString & " \ " & parts(3).ToString
+                                DGV.Rows(indx).Cells("dgvSpeed").Value = parts(4)
+                                DGV.Rows(indx).Cells("dgvFE").Value = parts(2) & " \ " & parts(3)
 
                             Case parts(5).Contains("connected")
-                                DGV.Rows(indx).Cells("dgvIO").Value = parts(7).ToString
+                                DGV.Rows(indx).Cells("dgvIO").Value = parts(7)
                                 DGV.Rows(indx).DefaultCellStyle.BackColor = Color.LimeGreen
-                                DGV.Rows(indx).Cells("dgvSpeed").Value = parts(4).ToString
-                                DGV.Rows(indx).Cells("dgvFE").Value = parts(2).ToString & " \ " & parts(3).ToString
+                                DGV.Rows(indx).Cells("dgvSpeed").Value = parts(4)
+                                DGV.Rows(indx).Cells("dgvFE").Value = parts(2) & " \ " & parts(3)
                                 mySites(indx, 7) = parts(1)
                                 mySites(indx, 12) = "Connected"
-                                mySites(indx, 13) = parts(2).ToString
-                                mySites(indx, 14) = parts(3).ToString
-                                mySites(indx, 15) = parts(4).ToString
+                                mySites(indx, 13) = parts(2)
+                                mySites(indx, 14) = parts(3)
+                                mySites(indx, 15) = parts(4)
                                 mySites(indx, 17) = ""  'q931 message, clear for this call
                                 mySites(indx, 18) = 0   'certificate count reset
 
@@ -399,10 +398,10 @@ Partial Public Class Form1
                         End If
                         ' indx and site both come from Pieces(1), so they name the same row.
                         DGV.Rows(indx).Cells("dgvStatus").Value = parts(6)
-                        DGV.Rows(indx).Cells("dgvIO").Value = parts(2).ToString
-                        DGV.Rows(indx).Cells("dgvQ931").Value = parts(8).ToString
-                        siteQ931(indx) = parts(8).ToString
-                        mySites(indx, 17) = parts(8).ToString   'q931 message
+                        DGV.Rows(indx).Cells("dgvIO").Value = parts(2)
+                        DGV.Rows(indx).Cells("dgvQ931").Value = parts(8)
+                        siteQ931(indx) = parts(8)
+                        mySites(indx, 17) = parts(8)   'q931 message
 
                         ' The cases run in this order on purpose. "disconnected" contains
                         ' "connected" and "disconnecting" contains "connecting", so the longer
@@ -424,13 +423,13 @@ Partial Public Class Form1
                     ' kept in mySites is left as it was.
                     Case parts(6).Contains("disconnecting")
                         DGV.Rows(indx).DefaultCellStyle.BackColor = Color.White
-                        DGV.Rows(indx).Cells("dgvFE").Value = parts(4).ToString & " \ " & parts(5).ToString
-                        DGV.Rows(indx).Cells("dgvSpeed").Value = parts(7).ToString
+                        DGV.Rows(indx).Cells("dgvFE").Value = parts(4) & " \ " & parts(5)
+                        DGV.Rows(indx).Cells("dgvSpeed").Value = parts(7)
 
                         Case parts(6).Contains("connecting")
                             DGV.Rows(indx).DefaultCellStyle.BackColor = Color.Yellow
-                            DGV.Rows(indx).Cells("dgvFE").Value = parts(4).ToString & " \ " & parts(5).ToString
-                            DGV.Rows(indx).Cells("dgvSpeed").Value = parts(7).ToString
+                            DGV.Rows(indx).Cells("dgvFE").Value = parts(4) & " \ " & parts(5)
+                            DGV.Rows(indx).Cells("dgvSpeed").Value = parts(7)
 
                         Case parts(6).Contains("ringing")
                             ' A ringing update resets the row only while siteActive is false for
@@ -438,36 +437,36 @@ Partial Public Class Form1
                             If siteActive(indx) = False Then
                                 DGV.Rows(indx).DefaultCellStyle.BackColor = Color.Yellow
                                 DGV_Clear_Stats(Me.DGV, indx)
-                                DGV.Rows(indx).Cells("dgvIO").Value = parts(2).ToString
-                                DGV.Rows(indx).Cells("dgvSpeed").Value = parts(7).ToString
+                                DGV.Rows(indx).Cells("dgvIO").Value = parts(2)
+                                DGV.Rows(indx).Cells("dgvSpeed").Value = parts(7)
                                 DGV.Rows(indx).Cells("dgvStart").Value = ""
                                 DGV.Rows(indx).Cells("dgvDuration").Value = ""
-                                DGV.Rows(indx).Cells("dgvFE").Value = parts(4).ToString & " \ " & parts(5).ToString
+                                DGV.Rows(indx).Cells("dgvFE").Value = parts(4) & " \ " & parts(5)
                                 mySites(indx, 7) = parts(3)
                                 mySites(indx, 12) = "Ringing"
-                                mySites(indx, 13) = parts(4).ToString
-                                mySites(indx, 14) = parts(5).ToString
-                                mySites(indx, 15) = parts(7).ToString
-                                mySites(indx, 17) = parts(8).ToString   'q931 message
-                                CallID(indx) = parts(3).ToString    ' Since ringing is the first state a call goes through, this should assign the correct ID to the site all calls go through this.
+                                mySites(indx, 13) = parts(4)
+                                mySites(indx, 14) = parts(5)
+                                mySites(indx, 15) = parts(7)
+                                mySites(indx, 17) = parts(8)   'q931 message
+                                CallID(indx) = parts(3)    ' Since ringing is the first state a call goes through, this should assign the correct ID to the site all calls go through this.
 
                             End If
 
                         Case parts(6).Contains("connected")
                             ' Starts the packet-loss baseline again at zero for the new call.
                             oldSitePacketLoss(indx) = 0
-                            DGV.Rows(indx).Cells("dgvIO").Value = parts(2).ToString
+                            DGV.Rows(indx).Cells("dgvIO").Value = parts(2)
                             DGV.Rows(indx).DefaultCellStyle.BackColor = Color.LimeGreen
                             DGV.Rows(indx).Cells("dgvStart").Value = Format(Now, "HH:mm:ss")
-                            DGV.Rows(indx).Cells("dgvSpeed").Value = parts(7).ToString
-                            DGV.Rows(indx).Cells("dgvFE").Value = parts(4).ToString & " \ " & parts(5).ToString
+                            DGV.Rows(indx).Cells("dgvSpeed").Value = parts(7)
+                            DGV.Rows(indx).Cells("dgvFE").Value = parts(4) & " \ " & parts(5)
                             DGV_Clear_Stats(Me.DGV, indx)
                             mySites(indx, 7) = parts(3)
                             mySites(indx, 12) = "Connected"
-                            mySites(indx, 13) = parts(4).ToString
-                            mySites(indx, 14) = parts(5).ToString
-                            mySites(indx, 15) = parts(7).ToString
-                            mySites(indx, 17) = parts(8).ToString   'q931 message
+                            mySites(indx, 13) = parts(4)
+                            mySites(indx, 14) = parts(5)
+                            mySites(indx, 15) = parts(7)
+                            mySites(indx, 17) = parts(8)   'q931 message
                             ActiveCalls += 1
                             MakeSound()
                             FadeMe(My.Settings.OpacityMaximum / 100)

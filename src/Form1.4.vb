@@ -152,8 +152,8 @@ Partial Public Class Form1
 
                         Case line.StartsWith("Total Calls:")
                             totalCalls = CInt(line.Substring(21))
-                            CallCount(Which) = CInt(totalCalls.ToString)
-                            siteCallCount(Which) = CInt(totalCalls.ToString)
+                            CallCount(Which) = totalCalls
+                            siteCallCount(Which) = totalCalls
 
                         Case line.StartsWith("Model:")
                             siteModel(Which) = line.Substring(21)
@@ -268,9 +268,7 @@ Partial Public Class Form1
     End Function
 
     Private Sub ATLB2(which As Object, msg As Object)
-        Dim dt As String
-        Dim dateStartTime As DateTime = DateTime.Now
-        dt = dateStartTime.ToString
+        Dim dt As String = DateTime.Now.ToString
         Dim filepath As String = path & "\" & SiteFileName.Replace(".csv", which.ToString & ".log")
         If My.Settings.SaveStats Then
             Try
@@ -321,10 +319,10 @@ Partial Public Class Form1
         Dim value As System.TimeSpan
         For x = 0 To sitecount - 1  'run it for every site that we are watching.
             Try
-                If DGV.Rows(x.ToString).Cells("dgvStatus").Value = "connected" Or DGV.Rows(x.ToString).Cells("dgvStatus").Value = "ringing" Then
+                If DGV.Rows(x).Cells("dgvStatus").Value = "connected" Or DGV.Rows(x).Cells("dgvStatus").Value = "ringing" Then
                     value = Now - StartTimes(x)
-                    DGV.Rows(x.ToString).Cells("dgvDuration").Value = value.Hours.ToString("00") & ":" & value.Minutes.ToString("00") & ":" & value.Seconds.ToString("00")
-                    DGV.Rows(x.ToString).Cells("dgv_Call_ID").Value = mySites(x, 7)
+                    DGV.Rows(x).Cells("dgvDuration").Value = value.Hours.ToString("00") & ":" & value.Minutes.ToString("00") & ":" & value.Seconds.ToString("00")
+                    DGV.Rows(x).Cells("dgv_Call_ID").Value = mySites(x, 7)
                     mySites(x, 16) = value.Hours.ToString("00") & ":" & value.Minutes.ToString("00") & ":" & value.Seconds.ToString("00")
                 End If
 
@@ -350,7 +348,6 @@ Partial Public Class Form1
 
     Private Sub DGV_MouseClick(sender As Object, e As MouseEventArgs) Handles DGV.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right And e.Clicks = 1 Then
-            Dim row As DataGridView = sender
             Try
                 cms.Show(sender, e.Location)
             Catch ex As Exception
@@ -359,7 +356,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DGV_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGV.CellMouseDown
-        LastMouseClickTime = CDbl(System.DateTime.Now.TimeOfDay.TotalMilliseconds) + (SelectionTimeOut * 1000)
+        LastMouseClickTime = System.DateTime.Now.TimeOfDay.TotalMilliseconds + (SelectionTimeOut * 1000)
 
         If e.ColumnIndex >= 0 AndAlso e.Button = Windows.Forms.MouseButtons.Right Then
             Try

@@ -101,9 +101,9 @@ Partial Public Class Form1
                             ' The loss cells turn pink only when the counter differs from the
                             ' previous sample for this site. The new count is stored, so a steady
                             ' nonzero count goes back to green or white on the next sample.
-                            If CInt(ploss) <> oldSitePacketLoss(which) Then
+                            If ploss <> oldSitePacketLoss(which) Then
                                 ColorColumns(which, Color.LightPink)
-                                oldSitePacketLoss(which) = CInt(ploss)
+                                oldSitePacketLoss(which) = ploss
                             Else
                                 If siteActive(which) Then
                                     ColorColumns(which, Color.LimeGreen)
@@ -115,7 +115,7 @@ Partial Public Class Form1
                             Dim PercentLoss As Double = CDbl(pair(1))
                             ' Any nonzero percentage colours the cell, unlike the counter, which
                             ' only reacts to change.
-                            If CDbl(PercentLoss) > 0 Then
+                            If PercentLoss > 0 Then
                                 DGV.Rows(which).Cells("dgv_ppktloss").Style.BackColor = Color.Pink
                             Else
                                 If siteActive(which) Then
@@ -241,7 +241,6 @@ Partial Public Class Form1
 
     Private Sub DGV_KeyDown(sender As Object, e As KeyEventArgs) Handles DGV.KeyDown
         Dim DGV As DataGridView = CType(sender, DataGridView)
-        Dim FontName As String = DGV.Name + "Font"
 
         ' Only Ctrl alone counts, so Ctrl+Shift with plus or minus does nothing.
         If (Control.ModifierKeys = Keys.Control) Then
@@ -446,7 +445,7 @@ Partial Public Class Form1
     Private Sub CustomToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CustomToolStripMenuItem.Click, DefaultToolStripMenuItem.Click, UnHideAllColumnsToolStripMenuItem1.Click, FormatToolStripMenuItem.Click, PacketLossToolStripMenuItem1.Click, HideAllColumnsToolStripMenuItem1.Click
         Dim tsmi As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
         ' The Tag must be a key present in AllColumnsDictionary.
-        LoadColumnVisibility(DGV, AllColumnsToolStripMenuItem, AllColumnsDictionary(CType(tsmi.Tag, String)).ToString)
+        LoadColumnVisibility(DGV, AllColumnsToolStripMenuItem, AllColumnsDictionary(CType(tsmi.Tag, String)))
     End Sub
 
     Private Sub DebugToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DebugToolStripMenuItem.Click

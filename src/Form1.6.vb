@@ -58,7 +58,6 @@ Partial Public Class Form1
         Next
 
         Dim MaxIRow As Integer = I_Row - 1
-        Dim ColumnOutCount As Integer
         Dim xmlOutString As String = ""
         Dim csvOutString As String = ""
         Dim SQL_String As String = ""
@@ -70,7 +69,6 @@ Partial Public Class Form1
                 csvOutString = ""
                 SQL_String = "Insert into " + VTC_M2_Table + " values ("
                 Dim r = DGVr(I_Row)
-                ColumnOutCount = 0
                 Dim XmlColCounter As Integer = 0
 
                 For I = 0 To DGV.ColumnCount - 1
@@ -209,7 +207,6 @@ Partial Public Class Form1
 
         Dim row As DataGridViewRow = DGV.Rows(r)
 
-        Dim ColumnCount As Integer = 0
         Dim XmlColCounter As Integer = 0
 
         For I = 0 To DGV.ColumnCount - 1
@@ -515,7 +512,7 @@ Partial Public Class Form1
         End If
         setToolTips()
         My.Settings.Save()
-        TimeOutInCall = Convert.ToInt32(My.Settings.TimeOutInCall)
+        TimeOutInCall = My.Settings.TimeOutInCall
     End Sub
 
     'Form overrides dispose to clean up the component list.
