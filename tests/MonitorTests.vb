@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports VTCM2
 
-''' <summary>Jobs 3 to 6, 15 and 22: the monitor against the codec stand-in.</summary>
+''' <summary>The monitor against the codec stand-in.</summary>
 Public Class MonitorTests
 
     ''' <summary>

@@ -1,6 +1,6 @@
 Imports VTCM2
 
-''' <summary>Jobs 2, 7 to 10 and 17: the site list.</summary>
+''' <summary>The site list: import, add, edit, remove, save and AutoStart.</summary>
 Public Class SitesTests
 
     Private Shared Function Site(n As Integer) As String()

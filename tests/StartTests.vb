@@ -1,7 +1,7 @@
 Imports System.Diagnostics
 Imports VTCM2
 
-''' <summary>Job 1 (start) and job 21 (help).</summary>
+''' <summary>The start and the help pages.</summary>
 Public Class StartTests
 
     <Fact>

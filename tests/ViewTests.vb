@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports VTCM2
 
-''' <summary>Jobs 11 to 14 and 16 to 20: the context menu, preferences, views and exit.</summary>
+''' <summary>The context menu, preferences, views and exit.</summary>
 Public Class ViewTests
 
     Private Shared Function LastOpened() As String
