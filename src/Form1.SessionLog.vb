@@ -3,8 +3,6 @@ Imports System.Threading
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Private Sub MaximumFadeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MaximumFadeToolStripMenuItem.Click
         Dim maximumFade As String = InputBox("Please enter the maximum fade opacity (0-100)", "Maximum Fade", My.Settings.OpacityMaximum)
         If IsNumeric(maximumFade) Then

@@ -7,10 +7,6 @@ Imports System.ComponentModel
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    '
-    'holds the current row of DGV that is selected
-    'holds the systems values that are all filled in after a System is selected.
-
     Private Sub GetTelnet(Which As Integer)
 
         Dim client As New Net.Sockets.TcpClient
